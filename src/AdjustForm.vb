@@ -1,5 +1,4 @@
 Public Class AdjustForm
-    Inherits Object
 
     Public Const DESIGN_RESOLUTION_HEIGHT As Integer = 768
 
