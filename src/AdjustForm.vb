@@ -25,7 +25,6 @@ Public Class AdjustForm
     Public Shared Sub AdjustControlByScreenResolution(ByVal containCtrl As Control)
         Dim scr As Screen = Screen.PrimaryScreen
         Dim ratio As Double
-        Dim font As Font
         Dim maxFontSize As Integer
 
         If (scr.Bounds.Width < 800) Then
@@ -51,8 +50,7 @@ Public Class AdjustForm
             ' Fonts at or below maxFontSize keep their size so small text stays readable; only
             ' larger ones shrink.
             If (ctrl.Font.Size > maxFontSize) Then
-                font = New Font(ctrl.Font.FontFamily, ctrl.Font.Size * ratio, ctrl.Font.Style, ctrl.Font.Unit, ctrl.Font.GdiCharSet)
-                ctrl.Font = font
+                ctrl.Font = New Font(ctrl.Font.FontFamily, ctrl.Font.Size * ratio, ctrl.Font.Style, ctrl.Font.Unit, ctrl.Font.GdiCharSet)
             End If
 
             ctrl.Width = ctrl.Width * ratio
