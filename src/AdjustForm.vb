@@ -5,7 +5,6 @@ Public Class AdjustForm
     Public Shared Function AdjustSizeByScreenResolution(ByVal sSize As Size) As Size
         Dim scr As Screen = Screen.PrimaryScreen
         Dim ratio As Double
-        Dim newSize As New Size
 
         ' Only the primary screen counts: a 600-pixel-high display gives 600/768 = 0.78125, so a
         ' width of 800 becomes 625.
@@ -15,11 +14,8 @@ Public Class AdjustForm
             Return sSize
         End If
 
-        ' Products are rounded when stored back as Integer.
-        newSize.Width = sSize.Width * ratio
-        newSize.Height = sSize.Height * ratio
-
-        AdjustSizeByScreenResolution = newSize
+        ' Products are rounded when passed as Integer.
+        Return New Size(sSize.Width * ratio, sSize.Height * ratio)
     End Function
 
     Public Shared Sub AdjustControlByScreenResolution(ByVal containCtrl As Control)
